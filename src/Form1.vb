@@ -45,6 +45,26 @@ Public Class Form1
         AddHandler Load, AddressOf Form1_Load
     End Sub
 
+    ''' <summary>
+    ''' Joins the reader, the view and this window, then opens the model named on the command line,
+    ''' with the livery given after it.
+    ''' </summary>
+    Private Sub Form1_Load(sender As Object, e As EventArgs)
+        LoadWindowPosition()
+        Renderer3DControl1.Settings = ThisObjectRenderer_Renderer3DSettings
+        AddHandler ThisObjectReader_AllObjectReader.ObjectChanged, AddressOf Renderer3DControl1.OnObjectChanged
+        AddHandler ThisObjectReader_AllObjectReader.ObjectChanged, AddressOf OnObjectChanged
+        AddHandler ObjectChanged, AddressOf Renderer3DControl1.OnObjectChanged
+
+        If CommandLineArgs.Count > 0 Then
+            If CommandLineArgs.Count > 1 Then LoadTexture = CommandLineArgs(1)
+            ThisObjectReader_AllObjectReader.Read(CommandLineArgs(0))
+            loadingCircleToolStripMenuItem1.LoadingCircleControl.Active = True
+            loadingCircle.Active = True
+            loadingCircle.Visible = True
+        End If
+    End Sub
+
     Private Sub LoadWindowPosition()
         Dim pos As Point = My.Settings.WindowLocation
 
