@@ -38,7 +38,8 @@ Namespace ASToFra.ObjectReader
             If data.Length < 12 OrElse Encoding.ASCII.GetString(data, 0, 4) <> "RIFF" OrElse Encoding.ASCII.GetString(data, 8, 4) <> "MDLX" Then Return Nothing
 
             Dim model As New ObjectModel(UpAxis.Z_UP) With {.Name = Path.GetFileNameWithoutExtension(fileName)}
-            If Not ReadChunks(data, 12, 8 + BitConverter.ToInt32(data, 4), model, Nothing) Then Return Nothing
+            Dim finish = 8 + BitConverter.ToInt32(data, 4)
+            If finish > data.Length OrElse Not ReadChunks(data, 12, finish, model, Nothing) Then Return Nothing
 
             ' An aircraft folder holds model\x.mdl beside its texture.<livery> folders.
             Dim aircraftFolder = Path.GetDirectoryName(Path.GetDirectoryName(Path.GetFullPath(fileName)))
@@ -55,7 +56,6 @@ Namespace ASToFra.ObjectReader
         ''' Walks the chunks between start and finish; False when one runs past finish.
         ''' </summary>
         Private Shared Function ReadChunks(data As Byte(), start As Integer, finish As Integer, model As ObjectModel, lod As StatisticsLOD) As Boolean
-            If finish > data.Length Then Return False
             Dim pos = start
             Do While pos + 8 <= finish
                 Dim body = pos + 8
