@@ -141,6 +141,7 @@ Public Class Form1
             Form1.ShowDialog()
         End If
 
+        Form1.Dispose()
         Form1 = Nothing
     End Sub
 
@@ -162,6 +163,7 @@ Public Class Form1
             Form1.ShowDialog()
         End If
 
+        Form1.Dispose()
         Form1 = Nothing
     End Sub
 
@@ -240,8 +242,8 @@ Public Class Form1
             ' Only runs when a model is loaded and it has at least one livery.
             If currentObject.Liveries.Count > 0 Then
                 Dim TextureIndex As New Random
-                Dim n = TextureIndex.Next(0, currentObject.Liveries.Count - 1)
-                currentObject.SetLivery("HIGH_VIZ_XM650")
+                Dim n = TextureIndex.Next(0, currentObject.Liveries.Count)
+                currentObject.SetLivery(currentObject.Liveries(n))
 
                 RaiseEvent ObjectChanged(ObjectChangeLevel.Livery, currentObject, Me, "Changed livery")
             End If
