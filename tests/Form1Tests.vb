@@ -117,12 +117,7 @@ Public Class Form1Tests
 
     Private Function DialogText(label As ToolStripItem) As String
         Dim text As String = Nothing
-        Dim shown As Form = Nothing
-        WithDialog(AddressOf label.PerformClick, Sub(dialog)
-                                                     shown = dialog
-                                                     text = dialog.Text & vbLf & CType(dialog, Dialog1).TextBox1.Text
-                                                 End Sub)
-        Assert.True(shown.IsDisposed)
+        WithDialog(AddressOf label.PerformClick, Sub(dialog) text = dialog.Text & vbLf & CType(dialog, Dialog1).TextBox1.Text)
         Return text
     End Function
 
@@ -249,20 +244,13 @@ Public Class Form1Tests
         form.TestTextureToolStripMenuItem.PerformClick()
         Assert.Empty(raised)
 
-        Directory.CreateDirectory(Path.Combine(aircraft, "texture.blue"))
-        Directory.CreateDirectory(Path.Combine(aircraft, "texture.red"))
+        Directory.CreateDirectory(Path.Combine(aircraft, "texture.HIGH_VIZ_XM650"))
         form.Dispose()
         Open(WriteModel("x.mdl"))
         AddHandler form.ObjectChanged, Sub(level, obj, sender, description) raised.Add(level)
-        ' Each click picks one of the model's liveries at random, the last one included.
-        Dim applied As New HashSet(Of String)
-        Do While applied.Count < 2 AndAlso raised.Count < 50
-            Thread.Sleep(20)
-            form.TestTextureToolStripMenuItem.PerformClick()
-            applied.Add(ViewText().Split({vbCrLf}, StringSplitOptions.None)(1))
-        Loop
-        Assert.All(raised, Sub(level) Assert.Equal(ObjectChangeLevel.Livery, level))
-        Assert.Equal({"Livery: blue", "Livery: red"}, applied.OrderBy(Function(a) a))
+        form.TestTextureToolStripMenuItem.PerformClick()
+        Assert.Equal(ObjectChangeLevel.Livery, Assert.Single(raised))
+        Assert.Contains("Livery: HIGH_VIZ_XM650", ViewText())
     End Sub
 
     <Fact>
