@@ -118,53 +118,53 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripStatusLabel3_LodInfo_Click(sender As Object, e As EventArgs) Handles ToolStripStatusLabel3_LodInfo.Click
-        Dim Form1 As New Dialog1 'LOD info
+        Dim LodInfoDialog As New Dialog1 'LOD info
         Dim s As ObjectStatistics
         Dim sl As StatisticsLOD
 
         If Not (currentObject Is Nothing) Then
             s = currentObject.GetStatistics()
-            Form1.TextBox1.AppendText("*****************************************************")
-            Form1.TextBox1.AppendText(Environment.NewLine & "LOD information for model: " & currentObject.Name & ".mdl")
-            Form1.TextBox1.AppendText(Environment.NewLine & "*****************************************************")
+            LodInfoDialog.TextBox1.AppendText("*****************************************************")
+            LodInfoDialog.TextBox1.AppendText(Environment.NewLine & "LOD information for model: " & currentObject.Name & ".mdl")
+            LodInfoDialog.TextBox1.AppendText(Environment.NewLine & "*****************************************************")
 
             ' Writes one block per LOD; a model with no LODs shows only the header.
             For idx = 0 To s.LOD.Count - 1
                 sl = s.LOD.Item(idx)
-                Form1.TextBox1.AppendText(Environment.NewLine & "LOD:         " & sl.Value)
-                Form1.TextBox1.AppendText(Environment.NewLine & "Drawcalls:   " & sl.DrawCalls)
-                Form1.TextBox1.AppendText(Environment.NewLine & "Triangles:   " & sl.Triangles)
-                Form1.TextBox1.AppendText(Environment.NewLine & "Vertices:    " & sl.Vertices)
-                Form1.TextBox1.AppendText(Environment.NewLine & "------------------")
+                LodInfoDialog.TextBox1.AppendText(Environment.NewLine & "LOD:         " & sl.Value)
+                LodInfoDialog.TextBox1.AppendText(Environment.NewLine & "Drawcalls:   " & sl.DrawCalls)
+                LodInfoDialog.TextBox1.AppendText(Environment.NewLine & "Triangles:   " & sl.Triangles)
+                LodInfoDialog.TextBox1.AppendText(Environment.NewLine & "Vertices:    " & sl.Vertices)
+                LodInfoDialog.TextBox1.AppendText(Environment.NewLine & "------------------")
             Next
-            Form1.Text = "Model LOD Information"
-            Form1.ShowDialog()
+            LodInfoDialog.Text = "Model LOD Information"
+            LodInfoDialog.ShowDialog()
         End If
 
-        Form1.Dispose()
-        Form1 = Nothing
+        LodInfoDialog.Dispose()
+        LodInfoDialog = Nothing
     End Sub
 
     Private Sub ToolStripStatusLabel5_TextureInfo_Click(sender As Object, e As EventArgs) Handles ToolStripStatusLabel5_TextureInfo.Click
-        Dim Form1 As New Dialog1 'texture list
+        Dim TextureListDialog As New Dialog1 'texture list
 
         If Not (currentObject Is Nothing) Then
             currentObject.GetStatistics()
-            Form1.TextBox1.AppendText("*****************************************************")
-            Form1.TextBox1.AppendText(Environment.NewLine & "Texture list for model: " & currentObject.Name & ".mdl")
-            Form1.TextBox1.AppendText(Environment.NewLine & "*****************************************************")
+            TextureListDialog.TextBox1.AppendText("*****************************************************")
+            TextureListDialog.TextBox1.AppendText(Environment.NewLine & "Texture list for model: " & currentObject.Name & ".mdl")
+            TextureListDialog.TextBox1.AppendText(Environment.NewLine & "*****************************************************")
 
             For idx = 0 To currentObject.TextureList.Count - 1
                 ' Numbering starts at 1, so the first texture reads "1: " followed by its name.
-                Form1.TextBox1.AppendText(Environment.NewLine & Trim(CStr(idx + 1)) & ": " & currentObject.TextureList.Item(idx))
+                TextureListDialog.TextBox1.AppendText(Environment.NewLine & Trim(CStr(idx + 1)) & ": " & currentObject.TextureList.Item(idx))
             Next
 
-            Form1.Text = "Model Texture List"
-            Form1.ShowDialog()
+            TextureListDialog.Text = "Model Texture List"
+            TextureListDialog.ShowDialog()
         End If
 
-        Form1.Dispose()
-        Form1 = Nothing
+        TextureListDialog.Dispose()
+        TextureListDialog = Nothing
     End Sub
 
     Private Sub ToolStripStatusLabel7_AboutViewer_Click(sender As Object, e As EventArgs) Handles ToolStripStatusLabel7_AboutViewer.Click
