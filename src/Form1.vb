@@ -156,7 +156,7 @@ Public Class Form1
 
             For idx = 0 To currentObject.TextureList.Count - 1
                 ' Numbering starts at 1, so the first texture reads "1: " followed by its name.
-                TextureListDialog.TextBox1.AppendText(Environment.NewLine & Trim(CStr(idx + 1)) & ": " & currentObject.TextureList.Item(idx))
+                TextureListDialog.TextBox1.AppendText(Environment.NewLine & (idx + 1) & ": " & currentObject.TextureList.Item(idx))
             Next
 
             TextureListDialog.Text = "Model Texture List"
@@ -241,8 +241,7 @@ Public Class Form1
         If Not IsNothing(currentObject) Then
             ' Only runs when a model is loaded and it has at least one livery.
             If currentObject.Liveries.Count > 0 Then
-                Dim TextureIndex As New Random
-                Dim n = TextureIndex.Next(0, currentObject.Liveries.Count)
+                Dim n = New Random().Next(0, currentObject.Liveries.Count)
                 currentObject.SetLivery(currentObject.Liveries(n))
 
                 RaiseEvent ObjectChanged(ObjectChangeLevel.Livery, currentObject, Me, "Changed livery")
@@ -262,8 +261,8 @@ Public Class Form1
             currentObject.GetStatistics()
             ToolStripStatusLabel6_ModelInfo.Text = currentObject.Name & ".mdl"
             ' The counts are turned into strings implicitly, e.g. 3 gives "3 LODs".
-            ToolStripStatusLabel2_LodCounter.Text = Trim(currentObject.GetNumberOfLODs()) & " LODs"
-            ToolStripStatusLabel4_TextureCounter.Text = Trim(currentObject.TextureList.Count) & " Textures"
+            ToolStripStatusLabel2_LodCounter.Text = currentObject.GetNumberOfLODs() & " LODs"
+            ToolStripStatusLabel4_TextureCounter.Text = currentObject.TextureList.Count & " Textures"
             loadingCircleToolStripMenuItem1.LoadingCircleControl.Active = False
             loadingCircle.Active = False
             loadingCircle.Visible = False
