@@ -309,29 +309,12 @@ Partial Class Form1
     End Sub
 
     Friend WithEvents StatusStrip1 As StatusStrip
-    Friend WithEvents ToolStripStatusLabel_SetColor As ToolStripStatusLabel
     Friend WithEvents ColorDialog1 As ColorDialog
     Friend WithEvents OpenFileDialog1 As OpenFileDialog
-    Friend WithEvents ToolStripStatusLabel_LODInfo As ToolStripStatusLabel
-    Friend WithEvents ToolStripStatusLabel_TextureInfo As ToolStripStatusLabel
-    Friend WithEvents ToolStripStatusLabel_Model As ToolStripStatusLabel
-    Friend WithEvents ToolStripDropDownButton_SetViewMode As ToolStripDropDownButton
-    Friend WithEvents ToolStripMenuItem_FreeRotate As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem_ViewTop As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem_ViewBottom As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem_ViewLeft As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem_ViewRight As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem_ViewFront As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem_ViewBack As ToolStripMenuItem
-    Friend WithEvents ToolStripStatusLabel_AboutViewer As ToolStripStatusLabel
     Private WithEvents loadingCircleToolStripMenuItem1 As MRG.Controls.UI.LoadingCircleToolStripMenuItem
     Private WithEvents loadingCircle As MRG.Controls.UI.LoadingCircle
     Private WithEvents Renderer3DControl1 As ASToFra.ObjectRenderer.Renderer3DControl
-    Friend WithEvents ToolStripStatusLabel_LODs As ToolStripStatusLabel
-    Friend WithEvents ToolStripStatusLabel_Textures As ToolStripStatusLabel
-    Friend WithEvents ToolStripDropDownButton1 As ToolStripDropDownButton
     Friend WithEvents OpenMDLToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents TestLiveryToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripStatusLabel1_SetColor As ToolStripStatusLabel
     Friend WithEvents ToolStripStatusLabel2_LodCounter As ToolStripStatusLabel
     Friend WithEvents ToolStripStatusLabel3_LodInfo As ToolStripStatusLabel
