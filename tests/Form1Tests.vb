@@ -8,8 +8,8 @@ Imports AIAEModelViewer.My
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Each job of the viewer, run through Form1 as the program joins it, on small .mdl files that
-''' the tests write.
+''' Each feature of the viewer, driven through Form1 as the program wires it up, on small .mdl
+''' files that the tests write.
 ''' </summary>
 Public Class Form1Tests
     Implements IDisposable
